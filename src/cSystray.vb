@@ -59,6 +59,7 @@ Public Class cSystray
     End Sub
 
     Private Sub miExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miExit.Click
+        niSysTray.Visible = False
         RaiseEvent CloseToolClicked()
 
     End Sub

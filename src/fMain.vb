@@ -56,7 +56,7 @@ Public Class fMain
         mTray = New cSystray(Me.Icon, "CYRINO Stream2Dream")
 
         'Check if auto start file exists
-        If File.Exists(CurDir() & "\autostart") Then
+        If File.Exists(Path.Combine(CurDir(), "autostart")) Then
             ' The check uses the current working directory, and only the file's existence counts.
             ShowPanel("PanelStreamstarter")
         End If

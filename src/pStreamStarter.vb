@@ -85,7 +85,7 @@ Public Class pStreamStarter
 
          mTcpServer.Send(Header)
       Else
-         If Data.Length < 2 And Data <> "2" Then
+         If Data.Length < 2 And Data <> "2" And Data <> "8" And Data <> "9" Then
             SetText("[TCP-Server] " & System.DateTime.Now.ToString & " - Received an unknown command")
             mTcpServer.Send("Unknown Command")
          Else
