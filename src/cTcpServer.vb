@@ -37,8 +37,9 @@ Public Class cTcpServer
 
                 Dim stream As NetworkStream = client.GetStream()
                 Dim bytes(client.ReceiveBufferSize) As Byte
-                stream.Read(bytes, 0, client.ReceiveBufferSize)
-                RaiseEvent OnDataArrival(Encoding.ASCII.GetString(bytes))
+                Dim count As Integer = stream.Read(bytes, 0, client.ReceiveBufferSize)
+                If count = 0 Then Throw New IO.IOException("The client closed the connection")
+                RaiseEvent OnDataArrival(Encoding.ASCII.GetString(bytes, 0, count))
 
             Catch ex As Exception
 
@@ -47,6 +48,7 @@ Public Class cTcpServer
                     Exit Sub
                 End If
                 Try
+                    client.Close()
                     client = listener.AcceptTcpClient()
                 Catch exc As Exception
 

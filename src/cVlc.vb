@@ -19,7 +19,7 @@ Public Class cVlc
 
     End Sub
 
-    Public Sub StartVlc()
+    Public Function StartVlc() As Boolean
         Dim info As New ProcessStartInfo(My.Settings.Vlc, Options)
         info.UseShellExecute = False
         info.RedirectStandardOutput = True
@@ -29,11 +29,13 @@ Public Class cVlc
         Try
 
             mProcess.Start()
-
+            mProcess.BeginOutputReadLine()
 
         Catch ex As Exception
+            Return False
         End Try
-    End Sub
+        Return True
+    End Function
 
 
 End Class

@@ -200,6 +200,8 @@ Public Class fMain
             Me.Controls.Remove(PanelConfiguration)
         ElseIf mPanelSelected = "PanelStreamstarter" Then
             Me.Controls.Remove(PanelStreamstarter)
+            PanelStreamstarter.CloseConnections()
+            PanelStreamstarter.Dispose()
         ElseIf mPanelSelected = "" Then
             Logo.Visible = False
         End If

@@ -69,7 +69,8 @@ Public Class pConfiguration
                     End Try
                 Else
                     ' A long share name pushes its path onto the next line. That line counts as
-                    ' the path only if it contains a colon, and i is then advanced past it.
+                    ' the path only if it is indented and contains a colon, and i is then advanced
+                    ' past it.
                     If Not Line.Replace(" ", "") = "" And Not Line.Replace(vbCrLf, "") = "" And i + 1 < Output.Lines.Length Then
                         Name = GetRealString(Line)
                         Link = Output.Lines(i + 1)
@@ -78,7 +79,7 @@ Public Class pConfiguration
                         Link = Link.Replace("Default share", "")
                         Link = GetRealString(Link)
 
-                        If Link.Contains(":") Then
+                        If Link.Contains(":") And Output.Lines(i + 1).StartsWith(" ") Then
                             i += 1
                             Try
                                 SortedList(Name) = Link
@@ -93,6 +94,8 @@ Public Class pConfiguration
                 End If
             End If
         Next
+        Proc.Dispose()
+        Output.Dispose()
 
     End Sub
 

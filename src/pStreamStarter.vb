@@ -68,7 +68,7 @@ Public Class pStreamStarter
 
    ' ###################################################################################################################################
    Private Sub mTcpServer_OnDataArrival(ByVal Data As String) Handles mTcpServer.OnDataArrival
-      Data = Data.Substring(0, Data.LastIndexOf(vbLf))
+      If Data.Contains(vbLf) Then Data = Data.Substring(0, Data.LastIndexOf(vbLf))
 
       If Data.StartsWith("GET") Then
          Dim Header As String = ""
@@ -91,7 +91,10 @@ Public Class pStreamStarter
          Else
             Dim mCommand As String = Data.Substring(0, 1)
 
-            If mCommand = "0" Then
+            If mClientIp = "" And (mCommand = "1" Or mCommand = "2" Or mCommand = "8") Then
+               SetText("[Error] " & DateTime() & " - No client is logged in")
+               mTcpServer.Send("error###")
+            ElseIf mCommand = "0" Then
                Dim mClientIpNew As String = Data.Substring(1).Replace(Chr(10), "")
 
                If mClientIpNew.Contains("$") Then
@@ -163,9 +166,13 @@ Public Class pStreamStarter
                      mVlc.Options = mVlc.Options.Replace("\\", "\")
                   End If
 
-                  mVlc.StartVlc()
-                  mTcpServer.Send("ok###")
-                  SetText("[vlc] " & DateTime() & " - Movie: " & mNewMovie)
+                  If mVlc.StartVlc() Then
+                     mTcpServer.Send("ok###")
+                     SetText("[vlc] " & DateTime() & " - Movie: " & mNewMovie)
+                  Else
+                     SetText("[Error] Could not start the vlc-binary")
+                     mTcpServer.Send("error###")
+                  End If
                End If
             ElseIf mCommand = "2" Then
                ' We stop the movie

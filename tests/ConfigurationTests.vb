@@ -44,8 +44,8 @@ Public Class ConfigurationTests
     <Fact>
     Public Sub ParserSkipsDollarNamesStripsRemarksTakesLongNamesPathFromNextLine()
         Dim shares As String = Path.GetTempFileName()
-        File.WriteAllLines(shares, {"ADMIN$|C:\Windows|Remote Admin", "Films|D:\Films|Caching disabled", "Print$|C:\Spool|",
-                                    "Docs|E:\My Docs|Default share", "A-Very-Long-Share-Name|G:\Long Path\Movies|Caching enabled", "Last|H:\Last|"})
+        File.WriteAllLines(shares, {"Films|D:\Films|Caching disabled", "ADMIN$|C:\Windows|Remote Admin", "Print$|C:\Spool|",
+                                    "Laser|USB001|Spooled", "Docs|E:\My Docs|Default share", "A-Very-Long-Share-Name|G:\Long Path\Movies|Caching enabled", "Last|H:\Last|"})
         Environment.SetEnvironmentVariable("NET_SHARES", shares)
         Try
             Configure("", "")

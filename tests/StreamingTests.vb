@@ -63,6 +63,39 @@ Public Class StreamingTests
     End Sub
 
     <Fact>
+    Public Sub PlayerThatWritesMuchToItsOutputIsNotBlocked()
+        Dim played As String = Path.Combine(Path.GetTempPath(), "s2d-played")
+        File.Delete(played)
+        My.Settings.Vlc = "/bin/sh"
+        Using s As New Streaming
+            s.Ask("0127.0.0.1$-c ""yes | head -c 1000000; touch " & played & """ $$")
+            Assert.Equal("ok###", s.Ask("1movie.mkv"))
+            WaitFor(Function() File.Exists(played))
+            s.Ask("2")
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ServerHandsOnWhatWasSentAndTakesTheNextClientWhenOneCloses()
+        Dim server As New cTcpServer
+        Dim received As New Concurrent.ConcurrentQueue(Of String)
+        AddHandler server.OnDataArrival, Sub(data) received.Enqueue(data)
+        Dim listen As New Threading.Thread(AddressOf server.Listen)
+        listen.Start()
+        WaitFor(Function() Member(server, "listener") IsNot Nothing AndAlso CBool(Member(Member(server, "listener"), "Active")))
+        Dim messages = {"first" & vbLf, "second" & vbLf}
+        For Each message As String In messages
+            Using client As New TcpClient("127.0.0.1", 9916)
+                client.GetStream().Write(Text.Encoding.ASCII.GetBytes(message), 0, message.Length)
+                WaitFor(Function() received.Contains(message) Or received.Count >= messages.Length)
+            End Using
+        Next
+        server.CloseListener()
+        listen.Join()
+        Assert.Equal(messages, received.Take(messages.Length))
+    End Sub
+
+    <Fact>
     Public Sub LogOutAnswersOkAndLogsTheClientOut()
         Using s As New Streaming
             s.Ask(Login)
@@ -173,12 +206,19 @@ Public Class StreamingTests
     End Sub
 
     <Fact>
-    Public Sub ShutDownAnswersOkAndCallsWin32ShutdownForThisMachine()
+    Public Sub StartStopAndShutDownNeedALogInAndShutDownCallsWin32ShutdownForThisMachine()
         Dim errors As New StringWriter
         Dim console As TextWriter = System.Console.Error
         System.Console.SetError(errors)
         Try
             Using s As New Streaming
+                Assert.Equal("error###", s.Ask("8"))
+                Assert.Equal("error###", s.Ask("1movie.mkv"))
+                Assert.Equal("error###", s.Ask("2"))
+                s.Logged("No client is logged in")
+                Assert.Null(Member(s.Starter, "mVlc"))
+                Assert.DoesNotContain("Win32Shutdown", errors.ToString())
+                s.Ask(Login)
                 Assert.Equal("ok###", s.Ask("8"))
                 WaitFor(Function() errors.ToString().Contains("Win32Shutdown on " & Environment.MachineName & " (1, 0)"))
                 Assert.Equal("ok###", s.Ask("9"))
