@@ -71,7 +71,6 @@ Public Class StreamingTests
             s.Ask("0127.0.0.1$-c ""yes | head -c 1000000; touch " & played & """ $$")
             Assert.Equal("ok###", s.Ask("1movie.mkv"))
             WaitFor(Function() File.Exists(played))
-            s.Ask("2")
         End Using
     End Sub
 
