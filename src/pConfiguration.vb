@@ -105,7 +105,7 @@ Public Class pConfiguration
         VlcBinary.Text = My.Settings.Vlc
     End Sub
 
-    Private Sub SharedFolders_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MediaDirectories.SelectedValueChanged
+    Private Sub MediaDirectories_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MediaDirectories.SelectedValueChanged
         Try
             ' The Try absorbs a cleared selection, where SelectedItem is Nothing. The text box
             ' then shows the previously saved path.
